@@ -1,22 +1,15 @@
 Public Class StartTests
     <Fact>
     Public Sub TheProgramStartsWithTheMainWindow()
-        OnUiThread(Sub()
-                       Dim isDefaultInstance As Boolean
-                       Dim title As String = Nothing
-                       Using timer As New Timer With {.Interval = 50}
-                           AddHandler timer.Tick, Sub()
-                                                      timer.Stop()
-                                                      isDefaultInstance = Application.OpenForms(0) Is Program.Forms.FormMain
-                                                      title = Application.OpenForms(0).Text
-                                                      Application.OpenForms(0).Close()
-                                                  End Sub
-                           timer.Start()
-                           GetType(FormMain).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
-                       End Using
-                       Assert.True(isDefaultInstance)
-                       Assert.Equal("ezBates Special Edition 1.0 Demo", title)
-                   End Sub)
+        Dim isDefaultInstance As Boolean
+        Dim title As String = Nothing
+        Assert.True(EndsAfter(Sub()
+                                  isDefaultInstance = Application.OpenForms(0) Is Program.Forms.FormMain
+                                  title = Application.OpenForms(0).Text
+                                  Application.OpenForms(0).Close()
+                              End Sub))
+        Assert.True(isDefaultInstance)
+        Assert.Equal("ezBates Special Edition 1.0 Demo", title)
     End Sub
 
     <Fact>
@@ -33,5 +26,11 @@ Public Class StartTests
                        Assert.Equal(DialogResult.Cancel, result)
                        Assert.Equal("7", main.MaskedTextBoxInchesFromTop.Text.Substring(0, 2).Trim())
                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExitEndsTheProgram()
+        Assert.True(EndsAfter(Sub() Program.Forms.FormMain.ButtonExit.PerformClick()))
+        Assert.True(EndsAfter(Sub() Program.Forms.FormMain.ExitToolStripMenuItem.PerformClick()))
     End Sub
 End Class

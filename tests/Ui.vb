@@ -9,17 +9,37 @@ Friend Module Ui
     Friend Sub OnUiThread(ByVal body As Action)
         Dim failure As ExceptionDispatchInfo = Nothing
         Dim worker As New Threading.Thread(Sub()
-                                     Try
-                                         body()
-                                     Catch ex As Exception
-                                         failure = ExceptionDispatchInfo.Capture(ex)
-                                     End Try
-                                 End Sub)
+                                               Try
+                                                   body()
+                                               Catch ex As Exception
+                                                   failure = ExceptionDispatchInfo.Capture(ex)
+                                               End Try
+                                           End Sub)
         worker.SetApartmentState(Threading.ApartmentState.STA)
         worker.Start()
         worker.Join()
         If failure IsNot Nothing Then failure.Throw()
     End Sub
+
+    ''' <summary>
+    ''' Starts the program through its entry point, as mono does, and calls whenRunning from its
+    ''' message loop. True when the program then ends by itself; otherwise its main window is
+    ''' closed a moment later and the answer is False.
+    ''' </summary>
+    Friend Function EndsAfter(ByVal whenRunning As Action) As Boolean
+        Dim ticks As Integer
+        OnUiThread(Sub()
+                       Using timer As New Timer With {.Interval = 200}
+                           AddHandler timer.Tick, Sub()
+                                                      ticks += 1
+                                                      If ticks = 1 Then whenRunning() Else Application.OpenForms(0).Close()
+                                                  End Sub
+                           timer.Start()
+                           GetType(FormMain).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
+                       End Using
+                   End Sub)
+        Return ticks = 1
+    End Function
 
     ''' <summary>
     ''' Shows the main window, the default instance, and hands it to the test.
@@ -39,7 +59,8 @@ Friend Module Ui
     ''' <summary>
     ''' Runs the action and hands each dialog that comes on top to the next answer. Returns what
     ''' each answered dialog said: a message box its message, any other dialog its title. A dialog
-    ''' that finds no answer left is closed as cancelled, so that a wrong turn fails instead of hanging.
+    ''' that finds no answer left is closed as cancelled, so that a wrong turn fails instead of
+    ''' hanging.
     ''' </summary>
     Friend Function Answering(ByVal act As Action, ByVal ParamArray answers() As Action(Of Form)) As List(Of String)
         Dim pending As New Queue(Of Action(Of Form))(answers)
@@ -80,5 +101,70 @@ Friend Module Ui
                    dialog.Controls("MaskedTextBox1").Text = number
                    Accept(dialog)
                End Sub
+    End Function
+
+    ''' <summary>
+    ''' Renders the pages of the document's next print job instead of sending them to the printer.
+    ''' </summary>
+    Friend Sub Preview(ByVal document As PrintDocument)
+        document.PrintController = New PreviewPrintController()
+    End Sub
+
+    ''' <summary>
+    ''' Presses OK in the print dialog and has the job rendered: Mono's print dialog sets its own
+    ''' print controller on OK.
+    ''' </summary>
+    Friend Function AcceptToPreview(ByVal document As PrintDocument) As Action(Of Form)
+        Return Sub(dialog)
+                   Accept(dialog)
+                   Preview(document)
+               End Sub
+    End Function
+
+    Friend Function Pages(ByVal document As PrintDocument) As Bitmap()
+        Return Array.ConvertAll(CType(document.PrintController, PreviewPrintController).GetPreviewPageInfo(), Function(page) CType(page.Image, Bitmap))
+    End Function
+
+    ''' <summary>
+    ''' The ink inside area of a page: its bounds, a pixel being a hundredth of an inch, and its
+    ''' picture, rows of # and . that compare with Assert.Equal.
+    ''' </summary>
+    Friend Function InkIn(ByVal page As Bitmap, ByVal area As Rectangle) As (Bounds As Rectangle, Picture As String)
+        area.Intersect(New Rectangle(Point.Empty, page.Size))
+        Dim isInk = Function(x As Integer, y As Integer) page.GetPixel(x, y).A > 127 AndAlso page.GetPixel(x, y).R < 128
+        Dim left = area.Right, top = area.Bottom, right = area.Left - 1, bottom = area.Top - 1
+        For y = area.Top To area.Bottom - 1
+            For x = area.Left To area.Right - 1
+                If isInk(x, y) Then
+                    left = Math.Min(left, x) : right = Math.Max(right, x)
+                    top = Math.Min(top, y) : bottom = Math.Max(bottom, y)
+                End If
+            Next
+        Next
+        Dim picture As New Text.StringBuilder
+        For y = top To bottom
+            For x = left To right
+                picture.Append(If(isInk(x, y), "#"c, "."c))
+            Next
+            picture.AppendLine()
+        Next
+        Return (Rectangle.FromLTRB(left, top, right + 1, bottom + 1), picture.ToString())
+    End Function
+
+    Friend Function InkOf(ByVal page As Bitmap) As (Bounds As Rectangle, Picture As String)
+        Return InkIn(page, New Rectangle(Point.Empty, page.Size))
+    End Function
+
+    ''' <summary>
+    ''' The picture of text drawn in font on a page of the same printer, to compare with the
+    ''' program's pages.
+    ''' </summary>
+    Friend Function Printed(ByVal text As String, ByVal font As Font) As String
+        Using document As New PrintDocument
+            AddHandler document.PrintPage, Sub(sender, e) e.Graphics.DrawString(text, font, Brushes.Black, 100, 100)
+            Preview(document)
+            document.Print()
+            Return InkOf(Pages(document)(0)).Picture
+        End Using
     End Function
 End Module
