@@ -1433,7 +1433,7 @@ Public Class FormMain
                         If EndingPageLetterAsInteger = Asc("A") Then
                             BeginningPageLetterAsInteger = Asc("A") + PageNumberIncrement
                             MaskedTextBoxBeginningPageNumber.Text = Chr(BeginningPageLetterAsInteger)
-                            IncreaseNumberFlag = False
+                            IncreaseNumberFlag = True
                         Else
                             MaskedTextBoxBeginningPageNumber.Text = "A"
                             IncreaseNumberFlag = True
@@ -1455,7 +1455,7 @@ Public Class FormMain
                         If EndingPageLetterAsInteger = Asc("a") Then
                             BeginningPageLetterAsInteger = Asc("a") + PageNumberIncrement
                             MaskedTextBoxBeginningPageNumber.Text = Chr(BeginningPageLetterAsInteger)
-                            IncreaseNumberFlag = False
+                            IncreaseNumberFlag = True
                         Else
                             MaskedTextBoxBeginningPageNumber.Text = "a"
                             IncreaseNumberFlag = True
