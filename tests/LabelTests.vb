@@ -1,6 +1,4 @@
 Public Class LabelTests
-    Private Shared ReadOnly DefaultFont As New Font("Arial", 12, FontStyle.Bold)
-
     ''' <summary>
     ''' A label of the sheet of 80 (1/2 x 1-3/4) or of 30 (1 x 2-5/8), in hundredths of an inch:
     ''' each column has its gap before it, and the first row begins half an inch down.
@@ -28,10 +26,6 @@ Public Class LabelTests
         Return Array.ConvertAll(inks, Function(ink) ink.Picture)
     End Function
 
-    Private Shared Function PrintedLabels(ByVal ParamArray texts() As String) As String()
-        Return Array.ConvertAll(texts, Function(text) Printed(text, DefaultFont))
-    End Function
-
     <Fact>
     Public Sub PrintNextPrintsANumberOnTheChosenLabel()
         RunProgram(Sub(main)
@@ -40,15 +34,14 @@ Public Class LabelTests
                        main.MaskedTextBoxEndingPageNumber.Text = "5"
                        Dim said = Answering(AddressOf main.ButtonPrintNext.PerformClick, StartingLabel("7"), AcceptToPreview(main.PrintDocument3))
                        Assert.Equal({"Labels -- 1/2  x 1-3/4", "Print"}, said)
-                       Assert.Equal(PrintedLabels("Demo 5"), OnLabels(Pages(main.PrintDocument3).Single(), Of80(2, 3)))
-                       Assert.Equal("6", main.MaskedTextBoxBeginningPageNumber.Text)
-                       Assert.Equal("6", main.MaskedTextBoxEndingPageNumber.Text)
+                       Assert.Equal(Printed(DefaultFont, "Demo 5"), OnLabels(Pages(main.PrintDocument3).Single(), Of80(2, 3)))
+                       AssertBoxes(main, "6", "6")
                        Assert.Equal("10.60", main.MaskedTextBoxInchesFromTop.Text)
                        Assert.Equal("8", Program.Forms.Form2.MaskedTextBox1.Text)
 
                        ' After the last label the dialog offers the first one of a new sheet.
                        Answering(AddressOf main.ButtonPrintNext.PerformClick, StartingLabel("80"), AcceptToPreview(main.PrintDocument3))
-                       Assert.Equal(PrintedLabels("Demo 6"), OnLabels(Pages(main.PrintDocument3).Single(), Of80(20, 4)))
+                       Assert.Equal(Printed(DefaultFont, "Demo 6"), OnLabels(Pages(main.PrintDocument3).Single(), Of80(20, 4)))
                        Assert.Equal("1", Program.Forms.Form2.MaskedTextBox1.Text)
                    End Sub)
     End Sub
@@ -61,8 +54,8 @@ Public Class LabelTests
                        main.MaskedTextBoxEndingPageNumber.Text = "c"
                        Dim said = Answering(AddressOf main.ButtonPrintNext.PerformClick, StartingLabel("7"), AcceptToPreview(main.PrintDocument6))
                        Assert.Equal({"Labels -- 1 x 2-5/8", "Print"}, said)
-                       Assert.Equal(PrintedLabels("Demo a"), OnLabels(Pages(main.PrintDocument6).Single(), Of30(3, 1)))
-                       Assert.Equal("b", main.MaskedTextBoxBeginningPageNumber.Text)
+                       Assert.Equal(Printed(DefaultFont, "Demo a"), OnLabels(Pages(main.PrintDocument6).Single(), Of30(3, 1)))
+                       AssertBoxes(main, "b", "c")
                        Assert.Equal("8", Program.Forms.Form3.MaskedTextBox1.Text)
                    End Sub)
     End Sub
@@ -76,11 +69,10 @@ Public Class LabelTests
                        Answering(AddressOf main.ButtonPrintAll.PerformClick, StartingLabel("78"), AcceptToPreview(main.PrintDocument4))
                        Dim sheets = Pages(main.PrintDocument4)
                        Assert.Equal(2, sheets.Length)
-                       Assert.Equal(PrintedLabels("Demo 1", "Demo 2", "Demo 3"), OnLabels(sheets(0), Of80(20, 2), Of80(20, 3), Of80(20, 4)))
-                       Assert.Equal(PrintedLabels("Demo 4", "Demo 5", "Demo 6", "Demo 7", "Demo 8", "Demo 9", "Demo 10"),
+                       Assert.Equal(Printed(DefaultFont, "Demo 1", "Demo 2", "Demo 3"), OnLabels(sheets(0), Of80(20, 2), Of80(20, 3), Of80(20, 4)))
+                       Assert.Equal(Printed(DefaultFont, "Demo 4", "Demo 5", "Demo 6", "Demo 7", "Demo 8", "Demo 9", "Demo 10"),
                                     OnLabels(sheets(1), Of80(1, 1), Of80(1, 2), Of80(1, 3), Of80(1, 4), Of80(2, 1), Of80(2, 2), Of80(2, 3)))
-                       Assert.Equal("11", main.MaskedTextBoxBeginningPageNumber.Text)
-                       Assert.Equal("11", main.MaskedTextBoxEndingPageNumber.Text)
+                       AssertBoxes(main, "11", "11")
                    End Sub)
     End Sub
 
@@ -91,10 +83,9 @@ Public Class LabelTests
                        main.MaskedTextBoxBeginningPageNumber.Text = "A"
                        main.MaskedTextBoxEndingPageNumber.Text = "E"
                        Answering(AddressOf main.ButtonPrintAll.PerformClick, StartingLabel("1"), AcceptToPreview(main.PrintDocument9))
-                       Assert.Equal(PrintedLabels("Demo A", "Demo B", "Demo C", "Demo D", "Demo E"),
+                       Assert.Equal(Printed(DefaultFont, "Demo A", "Demo B", "Demo C", "Demo D", "Demo E"),
                                     OnLabels(Pages(main.PrintDocument9).Single(), Of30(1, 1), Of30(1, 2), Of30(1, 3), Of30(2, 1), Of30(2, 2)))
-                       Assert.Equal("F", main.MaskedTextBoxBeginningPageNumber.Text)
-                       Assert.Equal("F", main.MaskedTextBoxEndingPageNumber.Text)
+                       AssertBoxes(main, "F", "F")
                    End Sub)
     End Sub
 
@@ -106,8 +97,7 @@ Public Class LabelTests
                        Assert.Equal({"Labels -- 1/2  x 1-3/4"}, Answering(AddressOf main.ButtonPrintNext.PerformClick, AddressOf Cancel))
                        main.RadioButtonLabels2.Checked = True
                        Assert.Equal({"Labels -- 1 x 2-5/8"}, Answering(AddressOf main.ButtonPrintAll.PerformClick, AddressOf Cancel))
-                       Assert.Equal("1", main.MaskedTextBoxBeginningPageNumber.Text)
-                       Assert.Equal("3", main.MaskedTextBoxEndingPageNumber.Text)
+                       AssertBoxes(main, "1", "3")
                    End Sub)
     End Sub
 
@@ -122,13 +112,12 @@ Public Class LabelTests
                        main.MaskedTextBoxBeginningPageNumber.Text = "A"
                        main.MaskedTextBoxEndingPageNumber.Text = "A"
                        Answering(AddressOf main.ButtonPrintAll.PerformClick, StartingLabel("1"), AcceptToPreview(main.PrintDocument9))
-                       Assert.Equal(PrintedLabels("Demo A"), OnLabels(Pages(main.PrintDocument9).Single(), Of30(1, 1)))
-                       Assert.Equal("B", main.MaskedTextBoxBeginningPageNumber.Text)
-                       Assert.Equal("B", main.MaskedTextBoxEndingPageNumber.Text)
+                       Assert.Equal(Printed(DefaultFont, "Demo A"), OnLabels(Pages(main.PrintDocument9).Single(), Of30(1, 1)))
+                       AssertBoxes(main, "B", "B")
 
                        Answering(AddressOf main.ButtonPrintAll.PerformClick, AddressOf Accept, AcceptToPreview(main.PrintDocument9))
-                       Assert.Equal(PrintedLabels("Demo B"), OnLabels(Pages(main.PrintDocument9).Single(), Of30(1, 2)))
-                       Assert.Equal("C", main.MaskedTextBoxBeginningPageNumber.Text)
+                       Assert.Equal(Printed(DefaultFont, "Demo B"), OnLabels(Pages(main.PrintDocument9).Single(), Of30(1, 2)))
+                       AssertBoxes(main, "C", "C")
                    End Sub)
     End Sub
 End Class

@@ -1,9 +1,4 @@
 Public Class SheetTests
-    ''' <summary>
-    ''' FormMain's Drawfont until another font is picked.
-    ''' </summary>
-    Private Shared ReadOnly DefaultFont As New Font("Arial", 12, FontStyle.Bold)
-
     Private Shared Function PrintNext(ByVal main As FormMain) As (Bounds As Rectangle, Picture As String)
         Assert.Equal({"Print"}, Answering(AddressOf main.ButtonPrintNext.PerformClick, AcceptToPreview(main.PrintDocument1)))
         Return InkOf(Pages(main.PrintDocument1).Single())
@@ -16,15 +11,6 @@ Public Class SheetTests
         Return Array.ConvertAll(Pages(document), Function(page) InkOf(page).Picture)
     End Function
 
-    Private Shared Function PrintedPages(ByVal ParamArray texts() As String) As String()
-        Return Array.ConvertAll(texts, Function(text) Printed(text, DefaultFont))
-    End Function
-
-    Private Shared Sub AssertBoxes(ByVal main As FormMain, ByVal beginning As String, ByVal ending As String)
-        Assert.Equal(beginning, main.MaskedTextBoxBeginningPageNumber.Text)
-        Assert.Equal(ending, main.MaskedTextBoxEndingPageNumber.Text)
-    End Sub
-
     <Fact>
     Public Sub PrintNextPrintsTheNumberAndStepsTheBoxes()
         RunProgram(Sub(main)
@@ -32,14 +18,14 @@ Public Class SheetTests
                        main.MaskedTextBoxEndingPageNumber.Text = "7"
                        main.CheckBoxLeadingZeros.Checked = True
                        Dim ink = PrintNext(main)
-                       Assert.Equal(Printed("Demo 000005", DefaultFont), ink.Picture)
+                       Assert.Equal(Printed(DefaultFont, "Demo 000005"), {ink.Picture})
                        Assert.InRange(ink.Bounds.Right, 735, 760)
                        Assert.InRange(ink.Bounds.Top, 1040, 1046)
                        AssertBoxes(main, "6", "7")
 
                        main.MaskedTextBoxBeginningPageNumber.Text = "5"
                        main.CheckBoxLeadingZeros.Checked = False
-                       Assert.Equal(Printed("Demo 5", DefaultFont), PrintNext(main).Picture)
+                       Assert.Equal(Printed(DefaultFont, "Demo 5"), {PrintNext(main).Picture})
                    End Sub)
     End Sub
 
@@ -48,7 +34,7 @@ Public Class SheetTests
         RunProgram(Sub(main)
                        main.MaskedTextBoxBeginningPageNumber.Text = "c"
                        main.MaskedTextBoxEndingPageNumber.Text = "F"
-                       Assert.Equal(Printed("Demo c", DefaultFont), PrintNext(main).Picture)
+                       Assert.Equal(Printed(DefaultFont, "Demo c"), {PrintNext(main).Picture})
                        AssertBoxes(main, "d", "f")
                    End Sub)
     End Sub
@@ -56,11 +42,11 @@ Public Class SheetTests
     <Fact>
     Public Sub PrintAllPrintsAPageForEachNumberUpOrDown()
         RunProgram(Sub(main)
-                       Assert.Equal(PrintedPages("Demo 5"), PrintAll(main, "5", "5", main.PrintDocument1))
+                       Assert.Equal(Printed(DefaultFont, "Demo 5"), PrintAll(main, "5", "5", main.PrintDocument1))
                        AssertBoxes(main, "6", "6")
-                       Assert.Equal(PrintedPages("Demo 5", "Demo 6", "Demo 7"), PrintAll(main, "5", "7", main.PrintDocument2))
+                       Assert.Equal(Printed(DefaultFont, "Demo 5", "Demo 6", "Demo 7"), PrintAll(main, "5", "7", main.PrintDocument2))
                        AssertBoxes(main, "8", "8")
-                       Assert.Equal(PrintedPages("Demo 7", "Demo 6", "Demo 5"), PrintAll(main, "7", "5", main.PrintDocument5))
+                       Assert.Equal(Printed(DefaultFont, "Demo 7", "Demo 6", "Demo 5"), PrintAll(main, "7", "5", main.PrintDocument5))
                        AssertBoxes(main, "4", "4")
                    End Sub)
     End Sub
@@ -69,7 +55,7 @@ Public Class SheetTests
     Public Sub PrintAllPrintsAPageForEachLetterInSteps()
         RunProgram(Sub(main)
                        main.MaskedTextBoxPageNumberIncrement.Text = "2"
-                       Assert.Equal(PrintedPages("Demo X", "Demo Z"), PrintAll(main, "X", "Z", main.PrintDocument7))
+                       Assert.Equal(Printed(DefaultFont, "Demo X", "Demo Z"), PrintAll(main, "X", "Z", main.PrintDocument7))
                        AssertBoxes(main, "Z", "Z")
                    End Sub)
     End Sub
@@ -110,7 +96,7 @@ Public Class SheetTests
                        Dim maximum = Format(Int(1079 - picked.GetHeight()) / 100, "00.00")
                        Assert.Equal(maximum, main.MaskedTextBoxInchesFromTop.Text)
                        Assert.Equal("Inches From Top (Min=0.2 Max=" & maximum & ")", main.LabelInchesFromTop.Text)
-                       Assert.Equal(Printed("Demo 1", picked), PrintNext(main).Picture)
+                       Assert.Equal(Printed(picked, "Demo 1"), {PrintNext(main).Picture})
                    End Sub)
     End Sub
 

@@ -156,15 +156,27 @@ Friend Module Ui
     End Function
 
     ''' <summary>
-    ''' The picture of text drawn in font on a page of the same printer, to compare with the
+    ''' FormMain's Drawfont until another font is picked.
+    ''' </summary>
+    Friend ReadOnly DefaultFont As New Font("Arial", 12, FontStyle.Bold)
+
+    ''' <summary>
+    ''' The pictures of texts drawn in font on pages of the same printer, to compare with the
     ''' program's pages.
     ''' </summary>
-    Friend Function Printed(ByVal text As String, ByVal font As Font) As String
-        Using document As New PrintDocument
-            AddHandler document.PrintPage, Sub(sender, e) e.Graphics.DrawString(text, font, Brushes.Black, 100, 100)
-            Preview(document)
-            document.Print()
-            Return InkOf(Pages(document)(0)).Picture
-        End Using
+    Friend Function Printed(ByVal font As Font, ByVal ParamArray texts() As String) As String()
+        Return Array.ConvertAll(texts, Function(text)
+                                           Using document As New PrintDocument
+                                               AddHandler document.PrintPage, Sub(sender, e) e.Graphics.DrawString(text, font, Brushes.Black, 100, 100)
+                                               Preview(document)
+                                               document.Print()
+                                               Return InkOf(Pages(document)(0)).Picture
+                                           End Using
+                                       End Function)
     End Function
+
+    Friend Sub AssertBoxes(ByVal main As FormMain, ByVal beginning As String, ByVal ending As String)
+        Assert.Equal(beginning, main.MaskedTextBoxBeginningPageNumber.Text)
+        Assert.Equal(ending, main.MaskedTextBoxEndingPageNumber.Text)
+    End Sub
 End Module
