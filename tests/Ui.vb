@@ -131,7 +131,10 @@ Friend Module Ui
     ''' </summary>
     Friend Function InkIn(ByVal page As Bitmap, ByVal area As Rectangle) As (Bounds As Rectangle, Picture As String)
         area.Intersect(New Rectangle(Point.Empty, page.Size))
-        Dim isInk = Function(x As Integer, y As Integer) page.GetPixel(x, y).A > 127 AndAlso page.GetPixel(x, y).R < 128
+        Dim isInk = Function(x As Integer, y As Integer)
+                        Dim pixel = page.GetPixel(x, y)
+                        Return pixel.A > 127 AndAlso pixel.R < 128
+                    End Function
         Dim left = area.Right, top = area.Bottom, right = area.Left - 1, bottom = area.Top - 1
         For y = area.Top To area.Bottom - 1
             For x = area.Left To area.Right - 1
