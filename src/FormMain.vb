@@ -602,6 +602,13 @@ Public Class FormMain
                 End Try
 
                 If ContinueFlag = True Then
+                    ' With an increment of 0 a range would never reach its ending.
+                    If PageNumberIncrement = 0 And EndingPageNumber <> BeginningPageNumber Then
+                        MessageBox.Show("ERROR - Invalid Data - Page Number Increment", "ezBates", MessageBoxButtons.OK, _
+                                        MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly)
+                        Exit Sub
+                    End If
+
                     ' Equal values leave the direction from earlier clicks unchanged.
                     If EndingPageNumber > BeginningPageNumber Then
                         IncreaseNumberFlag = True
@@ -760,6 +767,13 @@ Public Class FormMain
                         End If
                     End If
 
+                    ' With an increment of 0 a range would never reach its ending.
+                    If PageNumberIncrement = 0 And EndingPageLetterAsInteger <> BeginningPageLetterAsInteger Then
+                        MessageBox.Show("ERROR - Invalid Data - Page Number Increment", "ezBates", MessageBoxButtons.OK, _
+                                        MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly)
+                        Exit Sub
+                    End If
+
                     ' The <> test leaves the flag untouched when the letters are equal.
                     If EndingPageLetterAsInteger < BeginningPageLetterAsInteger Then
                         IncreaseNumberFlag = False
@@ -817,6 +831,14 @@ Public Class FormMain
                         Form3.MaskedTextBox1.Text = Trim(TempString)
 
                     Else 'Not RadioButtonLabels1.Checked and not RadioButtonLabels2.Checked
+                        Try
+                            Drawpoint.Y = 100 * CSng(MaskedTextBoxInchesFromTop.Text) - 20
+                        Catch ex As Exception
+                            MessageBox.Show("ERROR - Invalid Data - Inches From Top", "ezBates", MessageBoxButtons.OK, _
+                                            MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly)
+                            Exit Sub
+                        End Try
+
                         ' A single letter on sheets is printed once, then stepped, bouncing at the
                         ' ends of the alphabet.
                         If BeginningPageLetterAsInteger = EndingPageLetterAsInteger Then

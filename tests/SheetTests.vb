@@ -126,6 +126,17 @@ Public Class SheetTests
                        main.MaskedTextBoxInchesFromTop.Text = "1060"
                        main.MaskedTextBoxEndingPageNumber.Text = ""
                        Assert.Equal({"ERROR - Invalid Data - Ending Page Number"}, Answering(AddressOf main.ButtonPrintAll.PerformClick, AddressOf Accept))
+                       ' Print All refuses a range that an increment of 0 never ends, and a letter range with no
+                       ' inches. Closing each dialog lets a print dialog in the message's place print nothing.
+                       main.MaskedTextBoxEndingPageNumber.Text = "7"
+                       main.MaskedTextBoxPageNumberIncrement.Text = "0"
+                       Assert.Equal({"ERROR - Invalid Data - Page Number Increment"}, Answering(AddressOf main.ButtonPrintAll.PerformClick))
+                       main.MaskedTextBoxBeginningPageNumber.Text = "a"
+                       main.MaskedTextBoxEndingPageNumber.Text = "c"
+                       Assert.Equal({"ERROR - Invalid Data - Page Number Increment"}, Answering(AddressOf main.ButtonPrintAll.PerformClick))
+                       main.MaskedTextBoxPageNumberIncrement.Text = "1"
+                       main.MaskedTextBoxInchesFromTop.Text = ""
+                       Assert.Equal({"ERROR - Invalid Data - Inches From Top"}, Answering(AddressOf main.ButtonPrintAll.PerformClick))
                    End Sub)
     End Sub
 End Class
