@@ -1604,7 +1604,10 @@ Public Class FormMain
     Private Sub TextBoxTextToPrecedePageNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxTextToPrecedePageNumber.TextChanged
         TempString3 = TextBoxTextToPrecedePageNumber.Text
         If Len(TempString3) > 0 Then
+            ' Setting Text puts the caret at the start; it goes back where the user was typing.
+            Dim Caret As Integer = TextBoxTextToPrecedePageNumber.SelectionStart
             TextBoxTextToPrecedePageNumber.Text = TempString3.Replace(" ", "_")
+            TextBoxTextToPrecedePageNumber.SelectionStart = Caret
         End If
     End Sub
 
@@ -1647,6 +1650,8 @@ Public Class FormMain
         TempString3 = TextBoxTextToPrecedePageNumber.Text
         If Len(TempString3) > 0 Then
             TempString4 = TempString3.Replace("_", " ")
+        Else
+            TempString4 = ""
         End If
         OutputString = TempString4 + Chr(BeginningPageLetterAsInteger)
     End Sub
