@@ -1243,6 +1243,17 @@ Public Class FormMain
         End Try
 
         If ValidEndingLetterFlag = True Then
+            Select Case EndingPageLetterAsInteger
+                Case 65 To 90 'A to Z
+                    ValidEndingLetterFlag = True
+                Case 97 To 122 'a to z
+                    ValidEndingLetterFlag = True
+                Case Else
+                    ValidEndingLetterFlag = False
+            End Select
+        End If
+
+        If ValidEndingLetterFlag = True Then
             If BeginningPageLetterAsInteger <= Asc("Z") Then
                 If EndingPageLetterAsInteger >= Asc("a") Then
                     EndingPageLetterAsInteger = EndingPageLetterAsInteger - 32
