@@ -183,8 +183,8 @@ Public Class FormMain
                 If RadioButtonLabels1.Checked Then
                     InchesFromTopAsString = MaskedTextBoxInchesFromTop.Text
                     Form2.ShowDialog()
-                    ' 1 is DialogResult.OK. Any other way of closing the dialog skips printing.
-                    If Form2.DialogResult = 1 Then
+                    ' Any way of closing the dialog other than OK skips printing.
+                    If Form2.DialogResult = Windows.Forms.DialogResult.OK Then
                         ' 80 labels in 4 columns of 20, each 50 by 175 hundredths of an inch, i.e.
                         ' 1/2 by 1-3/4 inches as the radio button says. 25 is the gap before each
                         ' column.
@@ -205,7 +205,7 @@ Public Class FormMain
                         LabelColumnNumber = LabelNumber - ((LabelRowNumber - 1) * LabelColumns)
 
                         PrintDialog1.Document = PrintDocument3
-                        If PrintDialog1.ShowDialog() = 1 Then
+                        If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                             ' PrintDocument3 draws OutputString as it stands, so it must be built
                             ' before Print is called.
                             Call SetOutputString()
@@ -222,7 +222,7 @@ Public Class FormMain
                 ElseIf RadioButtonLabels2.Checked Then
                     InchesFromTopAsString = MaskedTextBoxInchesFromTop.Text
                     Form3.ShowDialog()
-                    If Form3.DialogResult = 1 Then
+                    If Form3.DialogResult = Windows.Forms.DialogResult.OK Then
                         ' 30 labels in 3 columns of 10, each 100 by 262 hundredths of an inch
                         ' (about 1 by 2-5/8 inches), with 4 before each column. Label 7 here: row
                         ' 1 + 6 \ 3 = 3, column 7 - 6 = 1.
@@ -237,7 +237,7 @@ Public Class FormMain
                         LabelRowNumber = 1 + ((LabelNumber - 1) \ LabelColumns)
                         LabelColumnNumber = LabelNumber - ((LabelRowNumber - 1) * LabelColumns)
                         PrintDialog1.Document = PrintDocument3
-                        If PrintDialog1.ShowDialog() = 1 Then
+                        If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                             Call SetOutputString()
                             PrintDocument3.Print()
                         End If
@@ -259,7 +259,7 @@ Public Class FormMain
 
                     If ContinueFlag = True Then
                         PrintDialog1.Document = PrintDocument1
-                        If PrintDialog1.ShowDialog = 1 Then
+                        If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             Call SetOutputString()
                             PrintDocument1.Print()
 
@@ -354,7 +354,7 @@ Public Class FormMain
                 If RadioButtonLabels1.Checked Then
                     InchesFromTopAsString = MaskedTextBoxInchesFromTop.Text
                     Form2.ShowDialog()
-                    If Form2.DialogResult = 1 Then
+                    If Form2.DialogResult = Windows.Forms.DialogResult.OK Then
                         LabelsPerPage = 80
                         LabelHeightInPixels = 50
                         LabelWidthInPixels = 175
@@ -366,7 +366,7 @@ Public Class FormMain
                         LabelRowNumber = 1 + ((LabelNumber - 1) \ LabelColumns)
                         LabelColumnNumber = LabelNumber - ((LabelRowNumber - 1) * LabelColumns)
                         PrintDialog1.Document = PrintDocument6
-                        If PrintDialog1.ShowDialog() = 1 Then
+                        If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                             Call SetOutputStringLetters()
                             PrintDocument6.Print()
                         End If
@@ -379,7 +379,7 @@ Public Class FormMain
                 ElseIf RadioButtonLabels2.Checked Then
                     InchesFromTopAsString = MaskedTextBoxInchesFromTop.Text
                     Form3.ShowDialog()
-                    If Form3.DialogResult = 1 Then
+                    If Form3.DialogResult = Windows.Forms.DialogResult.OK Then
                         LabelsPerPage = 30
                         LabelHeightInPixels = 100
                         LabelWidthInPixels = 262
@@ -391,7 +391,7 @@ Public Class FormMain
                         LabelRowNumber = 1 + ((LabelNumber - 1) \ LabelColumns)
                         LabelColumnNumber = LabelNumber - ((LabelRowNumber - 1) * LabelColumns)
                         PrintDialog1.Document = PrintDocument6
-                        If PrintDialog1.ShowDialog() = 1 Then
+                        If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                             Call SetOutputStringLetters()
                             PrintDocument6.Print()
                         End If
@@ -411,7 +411,7 @@ Public Class FormMain
 
                     If ContinueFlag = True Then
                         PrintDialog1.Document = PrintDocument1
-                        If PrintDialog1.ShowDialog = 1 Then
+                        If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             Call SetOutputStringLetters()
                             PrintDocument1.Print()
 
@@ -619,7 +619,7 @@ Public Class FormMain
                     If RadioButtonLabels1.Checked Then
                         InchesFromTopAsString = MaskedTextBoxInchesFromTop.Text
                         Form2.ShowDialog()
-                        If Form2.DialogResult = 1 Then
+                        If Form2.DialogResult = Windows.Forms.DialogResult.OK Then
                             LabelsPerPage = 80
                             LabelHeightInPixels = 50
                             LabelWidthInPixels = 175
@@ -631,7 +631,7 @@ Public Class FormMain
                             LabelRowNumber = 1 + ((LabelNumber - 1) \ LabelColumns)
                             LabelColumnNumber = LabelNumber - ((LabelRowNumber - 1) * LabelColumns)
                             PrintDialog1.Document = PrintDocument4
-                            If PrintDialog1.ShowDialog() = 1 Then
+                            If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                 PrintDocument4.Print()
                             End If
                         End If
@@ -643,7 +643,7 @@ Public Class FormMain
                     ElseIf RadioButtonLabels2.Checked Then
                         InchesFromTopAsString = MaskedTextBoxInchesFromTop.Text
                         Form3.ShowDialog()
-                        If Form3.DialogResult = 1 Then
+                        If Form3.DialogResult = Windows.Forms.DialogResult.OK Then
                             LabelsPerPage = 30
                             LabelHeightInPixels = 100
                             LabelWidthInPixels = 262
@@ -657,7 +657,7 @@ Public Class FormMain
                             LabelRowNumber = 1 + ((LabelNumber - 1) \ LabelColumns)
                             LabelColumnNumber = LabelNumber - ((LabelRowNumber - 1) * LabelColumns)
                             PrintDialog1.Document = PrintDocument4
-                            If PrintDialog1.ShowDialog() = 1 Then
+                            If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                 PrintDocument4.Print()
                             End If
                         End If
@@ -679,7 +679,7 @@ Public Class FormMain
                             ' it, bouncing at 1 and 999999.
                             If BeginningPageNumber = EndingPageNumber Then
                                 PrintDialog1.Document = PrintDocument1
-                                If PrintDialog1.ShowDialog = 1 Then
+                                If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                                     Call SetOutputString()
                                     PrintDocument1.Print()
                                     If IncreaseNumberFlag Then
@@ -713,14 +713,14 @@ Public Class FormMain
                                 ' An ascending range uses PrintDocument2 and a descending range
                                 ' uses PrintDocument5, one number per page.
                                 PrintDialog1.Document = PrintDocument2
-                                If PrintDialog1.ShowDialog = 1 Then
+                                If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                                     Call SetOutputString()
                                     PrintDocument2.Print()
                                 End If
 
                             Else 'EndingPageNumber < BeginningPageNumber
                                 PrintDialog1.Document = PrintDocument5
-                                If PrintDialog1.ShowDialog = 1 Then
+                                If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                                     Call SetOutputString()
                                     PrintDocument5.Print()
                                 End If
@@ -784,7 +784,7 @@ Public Class FormMain
                     If RadioButtonLabels1.Checked Then
                         InchesFromTopAsString = MaskedTextBoxInchesFromTop.Text
                         Form2.ShowDialog()
-                        If Form2.DialogResult = 1 Then
+                        If Form2.DialogResult = Windows.Forms.DialogResult.OK Then
                             LabelsPerPage = 80
                             LabelHeightInPixels = 50
                             LabelWidthInPixels = 175
@@ -796,7 +796,7 @@ Public Class FormMain
                             LabelRowNumber = 1 + ((LabelNumber - 1) \ LabelColumns)
                             LabelColumnNumber = LabelNumber - ((LabelRowNumber - 1) * LabelColumns)
                             PrintDialog1.Document = PrintDocument9
-                            If PrintDialog1.ShowDialog() = 1 Then
+                            If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                 PrintDocument9.Print()
                             End If
                         End If
@@ -808,7 +808,7 @@ Public Class FormMain
                     ElseIf RadioButtonLabels2.Checked Then
                         InchesFromTopAsString = MaskedTextBoxInchesFromTop.Text
                         Form3.ShowDialog()
-                        If Form3.DialogResult = 1 Then
+                        If Form3.DialogResult = Windows.Forms.DialogResult.OK Then
                             LabelsPerPage = 30
                             LabelHeightInPixels = 100
                             LabelWidthInPixels = 262
@@ -822,7 +822,7 @@ Public Class FormMain
                             LabelRowNumber = 1 + ((LabelNumber - 1) \ LabelColumns)
                             LabelColumnNumber = LabelNumber - ((LabelRowNumber - 1) * LabelColumns)
                             PrintDialog1.Document = PrintDocument9
-                            If PrintDialog1.ShowDialog() = 1 Then
+                            If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                 PrintDocument9.Print()
                             End If
                         End If
@@ -843,7 +843,7 @@ Public Class FormMain
                         ' ends of the alphabet.
                         If BeginningPageLetterAsInteger = EndingPageLetterAsInteger Then
                             PrintDialog1.Document = PrintDocument1
-                            If PrintDialog1.ShowDialog = 1 Then
+                            If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                                 Call SetOutputStringLetters()
                                 PrintDocument1.Print()
                                 Select Case BeginningPageLetterAsInteger
@@ -891,13 +891,13 @@ Public Class FormMain
                             ' PrintDocument8, one letter per page.
                             If BeginningPageLetterAsInteger < EndingPageLetterAsInteger Then
                                 PrintDialog1.Document = PrintDocument7
-                                If PrintDialog1.ShowDialog = 1 Then
+                                If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                                     Call SetOutputStringLetters()
                                     PrintDocument7.Print()
                                 End If
                             Else
                                 PrintDialog1.Document = PrintDocument8
-                                If PrintDialog1.ShowDialog = 1 Then
+                                If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                                     Call SetOutputStringLetters()
                                     PrintDocument8.Print()
                                 End If
